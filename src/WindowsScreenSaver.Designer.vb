@@ -96,7 +96,6 @@ Partial Class WindowsScreenSaver
         Me.Controls.Add(Me.MovingPicture)
         Me.Controls.Add(Me.StartUpScreen)
         Me.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Enabled = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "WindowsScreenSaver"
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide

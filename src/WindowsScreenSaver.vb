@@ -239,6 +239,7 @@ Public Class WindowsScreenSaver
             ElseIf StartUpScreen.Tag = 6 Then
                 MovingPicture.Visible = True
                 Timer3.Enabled = False
+                Timer3.Interval = 100
                 ProgressBar1.Value = 0
                 StartUpScreen.Image = My.Resources.Windows_Xp_Startup_Screen
                 StartUpScreen.Location = New Point(192, 144)
