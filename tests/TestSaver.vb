@@ -14,15 +14,18 @@ Public Class TestSaver
         GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(timer, {EventArgs.Empty})
     End Sub
 
-    ' Jumps until the logo has room to move right and down, and reaches the right and the bottom
-    ' edge on different Timer2 ticks, so that each bounce steps the colour once.
-    Public Sub PlaceForBounce()
+    ' Left click, then jumps until the logo has room to move right and down, and reaches the right
+    ' and the bottom edge on different Timer2 ticks, so that each bounce steps the colour once;
+    ' then a right click.
+    Public Sub StartBouncing()
         Dim toRight, toBottom As Integer
+        ClickMouse(MouseButtons.Left)
         Do
             Tick(Timer1)
             toRight = Screen.PrimaryScreen.Bounds.Width - (MovingPicture.Width + 24) - MovingPicture.Left
             toBottom = Screen.PrimaryScreen.Bounds.Height - (MovingPicture.Height + 24) - MovingPicture.Top
         Loop Until toRight >= 0 AndAlso toBottom >= 0 AndAlso Math.Abs(toRight - toBottom) > 4
+        ClickMouse(MouseButtons.Right)
     End Sub
 
     Public Function BounceUntilTheColourChanges() As Color

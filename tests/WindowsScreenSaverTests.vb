@@ -43,9 +43,7 @@ Public Class WindowsScreenSaverTests
 
     <Fact>
     Public Sub RightClickBouncesTheSamePictureTwoPixelsATick()
-        Saver.ClickMouse(MouseButtons.Left)
-        Saver.PlaceForBounce()
-        Saver.ClickMouse(MouseButtons.Right)
+        Saver.StartBouncing()
         Assert.False(Saver.Timer1.Enabled)
         Assert.True(Saver.Timer2.Enabled)
         Dim before = Saver.MovingPicture.Location
@@ -66,9 +64,7 @@ Public Class WindowsScreenSaverTests
 
     <Fact>
     Public Sub ZeroStepsTheBackgroundOnBouncesUntilBacktick()
-        Saver.ClickMouse(MouseButtons.Left)
-        Saver.PlaceForBounce()
-        Saver.ClickMouse(MouseButtons.Right)
+        Saver.StartBouncing()
         Saver.PressKey("0"c)
         Assert.Equal(Color.Red, Saver.BounceUntilTheColourChanges())
         Assert.Equal(Color.Orange, Saver.BounceUntilTheColourChanges())
