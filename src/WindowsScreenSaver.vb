@@ -13,7 +13,7 @@ Public Class WindowsScreenSaver
     Dim LeftMouseClick As Boolean = True
     Dim ZeroPushed As Boolean = False
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub WindowsScreenSaver_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Picture = My.Resources.Windows_Xp_Startup_ScreenLogo
         DrawConfinedPic()
         ' This overrides the designer's 10000 ms, so the logo first jumps once a second.
@@ -28,7 +28,7 @@ Public Class WindowsScreenSaver
     ''' <summary>
     ''' Any key not listed below ends the program at once through End.
     ''' </summary>
-    Private Sub Form1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub WindowsScreenSaver_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Each digit pairs a jump period in ms with a bounce tick. At "5" the logo moves 2 px
         ' every 25 ms, about 80 px a second.
         If e.KeyChar = "1" Then
@@ -80,7 +80,7 @@ Public Class WindowsScreenSaver
     End Sub
 
 
-    Private Sub Form1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
+    Private Sub WindowsScreenSaver_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
         If e.Button = MouseButtons.Left Then
             ZeroPushed = False
             Me.BackColor = Color.Black
